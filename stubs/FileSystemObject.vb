@@ -1,0 +1,56 @@
+' Stand-in for the Windows component Scripting.FileSystemObject, which Form1 makes with
+' CreateObject("scripting.filesystemobject"). Only the members the program calls, on the real file system.
+<ProgId("Scripting.FileSystemObject")>
+Public Class FileSystemObject
+
+    ' Raises an error when the folder does not exist.
+    Public Function GetFolder(ByVal FolderPath As String) As Folder
+        If Not Directory.Exists(FolderPath) Then Throw New DirectoryNotFoundException("Path not found: " & FolderPath)
+        Return New Folder(FolderPath)
+    End Function
+
+    ' Takes a path or a File, whose default property is its Path.
+    Public Function GetFile(ByVal FileSpec As Object) As File
+        Dim FilePath = If(TypeOf FileSpec Is File, DirectCast(FileSpec, File).Path, CStr(FileSpec))
+        If Not IO.File.Exists(FilePath) Then Throw New FileNotFoundException("File not found: " & FilePath)
+        Return New File(FilePath)
+    End Function
+
+End Class
+
+Public Class Folder
+
+    Public ReadOnly Path As String
+
+    Public Sub New(ByVal FolderPath As String)
+        Path = FolderPath
+    End Sub
+
+    ' The files directly in the folder, not its subfolders, read once so that they can be deleted while enumerated.
+    Public ReadOnly Property Files As File()
+        Get
+            Return Array.ConvertAll(Directory.GetFiles(Path), Function(f) New File(f))
+        End Get
+    End Property
+
+End Class
+
+Public Class File
+
+    Public ReadOnly Path As String
+
+    Public Sub New(ByVal FilePath As String)
+        Path = FilePath
+    End Sub
+
+    Public ReadOnly Property Name As String
+        Get
+            Return IO.Path.GetFileName(Path)
+        End Get
+    End Property
+
+    Public Sub Delete()
+        IO.File.Delete(Path)
+    End Sub
+
+End Class
