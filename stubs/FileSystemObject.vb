@@ -9,11 +9,10 @@ Public Class FileSystemObject
         Return New Folder(FolderPath)
     End Function
 
-    ' Takes a path or a File, whose default property is its Path.
-    Public Function GetFile(ByVal FileSpec As Object) As File
-        Dim FilePath = If(TypeOf FileSpec Is File, DirectCast(FileSpec, File).Path, CStr(FileSpec))
-        If Not IO.File.Exists(FilePath) Then Throw New FileNotFoundException("File not found: " & FilePath)
-        Return New File(FilePath)
+    ' The program passes a File itself, whose default property is its Path.
+    Public Function GetFile(ByVal FileSpec As File) As File
+        If Not IO.File.Exists(FileSpec.Path) Then Throw New FileNotFoundException("File not found: " & FileSpec.Path)
+        Return New File(FileSpec.Path)
     End Function
 
 End Class
