@@ -13,10 +13,12 @@ Public Class Form1
     ' //
     Private Sub CleanCookies_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CleanCookies.Click
         strProfile = oSHELL.expandenvironmentstrings("%appdata%")
-        ' GetFolder raises an error when the folder is missing, so "Done!" is then never shown.
-        Dim objFolder = FSO.GetFolder(strProfile & "\Microsoft\Windows\Cookies")
-        Dim Files = objFolder.files
-        Call killFiles(Files)
+        ' GetFolder raises an error for a missing folder, which holds nothing to clean, so it is passed over.
+        If FSO.FolderExists(strProfile & "\Microsoft\Windows\Cookies") Then
+            Dim objFolder = FSO.GetFolder(strProfile & "\Microsoft\Windows\Cookies")
+            Dim Files = objFolder.files
+            Call killFiles(Files)
+        End If
         MsgBox("Done!")
     End Sub
 
@@ -25,9 +27,11 @@ Public Class Form1
     ' //
     Private Sub CleanCache_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CleanCache.Click
         strProfile = oSHELL.expandenvironmentstrings("%localappdata%")
-        Dim objFolder = FSO.GetFolder(strProfile & "\Microsoft\windows\Temporary Internet Files")
-        Dim Files = objFolder.Files
-        Call killFiles(Files)
+        If FSO.FolderExists(strProfile & "\Microsoft\windows\Temporary Internet Files") Then
+            Dim objFolder = FSO.GetFolder(strProfile & "\Microsoft\windows\Temporary Internet Files")
+            Dim Files = objFolder.Files
+            Call killFiles(Files)
+        End If
         MsgBox("Done!")
     End Sub
 
@@ -39,7 +43,11 @@ Public Class Form1
         For Each file In Files
             Files = FSO.getfile(file)
             ' Deletes every file except one named index.dat; subfolders are left alone.
-            If Not (Files.name = "index.dat") Then file.delete()
+            Try
+                If Not (Files.name = "index.dat") Then file.delete()
+            Catch
+                ' A file in use or read-only can't be deleted: it is left, and the rest go on.
+            End Try
         Next
     End Sub
 
@@ -48,15 +56,19 @@ Public Class Form1
     ' //
     Private Sub Both_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Both.Click
         strProfile = oSHELL.expandenvironmentstrings("%appdata%")
-        Dim objFolder = FSO.GetFolder(strProfile & "\Microsoft\Windows\Cookies")
-        Dim Files = objFolder.files
-        Call killFiles(Files)
+        If FSO.FolderExists(strProfile & "\Microsoft\Windows\Cookies") Then
+            Dim objFolder = FSO.GetFolder(strProfile & "\Microsoft\Windows\Cookies")
+            Dim Files = objFolder.files
+            Call killFiles(Files)
+        End If
 
         ' Cache sits under the local profile, cookies under the roaming one.
         strProfile = oSHELL.expandenvironmentstrings("%localappdata%")
-        Dim objFolder2 = FSO.GetFolder(strProfile & "\Microsoft\windows\Temporary Internet Files")
-        Dim Files2 = objFolder2.Files
-        Call killFiles(Files2)
+        If FSO.FolderExists(strProfile & "\Microsoft\windows\Temporary Internet Files") Then
+            Dim objFolder2 = FSO.GetFolder(strProfile & "\Microsoft\windows\Temporary Internet Files")
+            Dim Files2 = objFolder2.Files
+            Call killFiles(Files2)
+        End If
         MsgBox("Done!")
     End Sub
 

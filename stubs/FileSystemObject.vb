@@ -9,6 +9,10 @@ Public Class FileSystemObject
         Return New Folder(FolderPath)
     End Function
 
+    Public Function FolderExists(ByVal FolderSpec As String) As Boolean
+        Return Directory.Exists(FolderSpec)
+    End Function
+
     ' The program passes a File itself, whose default property is its Path.
     Public Function GetFile(ByVal FileSpec As File) As File
         If Not IO.File.Exists(FileSpec.Path) Then Throw New FileNotFoundException("File not found: " & FileSpec.Path)
@@ -48,7 +52,9 @@ Public Class File
         End Get
     End Property
 
+    ' Like the component's Delete without force, raises an error for a read-only file.
     Public Sub Delete()
+        If IO.File.GetAttributes(Path).HasFlag(FileAttributes.ReadOnly) Then Throw New UnauthorizedAccessException("Permission denied: " & Path)
         IO.File.Delete(Path)
     End Sub
 

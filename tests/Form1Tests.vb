@@ -91,12 +91,25 @@ Public Class Form1Tests
         Assert.Equal(Cleaned, Left(Cache))
     End Sub
 
+    ' A missing folder holds nothing to clean: it is passed over and the other one is still cleaned.
     <Fact>
-    Public Sub CleanBothRaisesWhenTheCookieFolderIsMissing()
+    Public Sub MissingFoldersArePassedOver()
         Directory.Delete(Cookies, True)
-        Assert.ThrowsAny(Of Exception)(Sub() Click(Function(f) f.Both))
-        Assert.Empty(Messages)
-        Assert.Equal(Untouched, Left(Cache))
+        Click(Function(f) f.CleanCookies)
+        Click(Function(f) f.Both)
+        Assert.Equal(Cleaned, Left(Cache))
+        Directory.Delete(Cache, True)
+        Click(Function(f) f.CleanCache)
+        Assert.Equal({"Done!", "Done!", "Done!"}, Messages)
+    End Sub
+
+    ' A file that can't be deleted, here a read-only one, is left and the others still go.
+    <Fact>
+    Public Sub CleanCookiesLeavesAFileItCannotDelete()
+        File.SetAttributes(Path.Combine(Cookies, "a.txt"), FileAttributes.ReadOnly)
+        Click(Function(f) f.CleanCookies)
+        Assert.Equal({"Done!"}, Messages)
+        Assert.Equal({"a.txt", "index.dat", Path.Combine("sub", "c.txt")}, Left(Cookies))
     End Sub
 
 End Class
