@@ -5,7 +5,7 @@ Public Class FileSystemObject
 
     ' Raises an error when the folder does not exist.
     Public Function GetFolder(ByVal FolderPath As String) As Folder
-        If Not Directory.Exists(FolderPath) Then Throw New DirectoryNotFoundException("Path not found: " & FolderPath)
+        If Not FolderExists(FolderPath) Then Throw New DirectoryNotFoundException("Path not found: " & FolderPath)
         Return New Folder(FolderPath)
     End Function
 
