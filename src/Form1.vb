@@ -41,10 +41,10 @@ Public Class Form1
     Sub killFiles(Files)
         Dim file
         For Each file In Files
-            Files = FSO.getfile(file)
+            Dim objFile = FSO.getfile(file)
             ' Deletes every file except one named index.dat; subfolders are left alone.
             Try
-                If Not (Files.name = "index.dat") Then file.delete()
+                If Not (objFile.name = "index.dat") Then file.delete()
             Catch
                 ' A file in use or read-only can't be deleted: it is left, and the rest go on.
             End Try
